@@ -6,7 +6,8 @@ Public Class Form1
     Dim breite% = 1200
     Dim höhe% = 800
     Dim innenschleife%
-    Dim a#, b#, c# = 32.234
+    Dim a#, b#
+    Dim c# = 32.234
     Dim stap#
     ''' <summary>
     ''' Only ever -1 or 1; negating it flips between the two modes.
