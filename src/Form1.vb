@@ -89,7 +89,9 @@ Public Class Form1
                 blau = Farbarray(farbwert, 2)
                 ' Drawn straight onto the control surface, so the image is not kept when the box
                 ' repaints.
-                PictureBox1.CreateGraphics().FillRectangle(New SolidBrush(Color.FromArgb(rot, grün, blau)), New Rectangle(yyy, xxx, 1, 1))
+                Using grafik As Graphics = PictureBox1.CreateGraphics(), pinsel As New SolidBrush(Color.FromArgb(rot, grün, blau))
+                    grafik.FillRectangle(pinsel, New Rectangle(yyy, xxx, 1, 1))
+                End Using
             Next xxx
         Next yyy
     End Sub

@@ -1,7 +1,6 @@
-' Runs Form1 on the display (Xvfb) and reads each drawing back from the screen. A drawing takes
-' minutes, so the tests choose Loop 3 or 4, where the orbit's x values are 0, 0, a and
-' x3 = a - Sign(a) * Sqrt(|b * a - 32.234|), with a = X-Start + column * Step and
-' b = Y-Start + row * Step.
+' Runs Form1 on the display (Xvfb) and reads each drawing back from the screen. The tests choose
+' Loop 3 or 4, where the orbit's x values are 0, 0, a and x3 = a - Sign(a) * Sqrt(|b * a - 32.234|),
+' with a = X-Start + column * Step and b = Y-Start + row * Step.
 Public Class Form1Tests
 
     ' Shows Form1 as the program does; Load fills the fields.
@@ -66,6 +65,20 @@ Public Class Form1Tests
                 AssertColour(0, 0, 0, shot, 1100, 400)       ' 60 * 4.4, entry 264 draws black
             End Using
         End Using
+    End Sub
+
+    ' Each pixel's Graphics and brush are freed once it is drawn, so a drawing takes no more
+    ' memory than the idle program; kept, they would pile up by the hundred megabytes.
+    <Fact>
+    Public Sub Start_FreesEachPixelsGraphicsAndBrush()
+        WithProgram(Sub(program)
+                        Process.Start("xdotool", "search --sync --onlyvisible --name ^Start$").WaitForExit()
+                        Dim idle = program.WorkingSet64
+                        Click("Start")
+                        Threading.Thread.Sleep(3000)
+                        program.Refresh()
+                        Assert.True(program.WorkingSet64 < idle + 50000000, $"{idle} bytes idle, {program.WorkingSet64} drawing")
+                    End Sub)
     End Sub
 
     <Fact>
