@@ -1,5 +1,5 @@
 Public Class Form1
-    Dim yyy%, xxx%, i%, n%
+    Dim spalte%, zeile%, i%, n%
     Dim schluss%
     Dim buffer#, xx#, yy#, x#, y#, farbwert%
     Dim flag As Byte
@@ -28,7 +28,7 @@ Public Class Form1
         innenschleife = TextBox5.Text
         farbfaktor = TextBox6.Text
 
-        For yyy = 1 To breite
+        For spalte = 1 To breite
             ' Lets Button2 and Button3 clicks run during drawing, so a mode change applies from
             ' the next column on.
             Application.DoEvents()
@@ -36,7 +36,7 @@ Public Class Form1
             ' 0.004, a ends at 4.8 and b at 3.2.
             a = a + stap
             b = TextBox2.Text
-            For xxx = 1 To höhe
+            For zeile = 1 To höhe
                 b = b + stap
                 ' Every pixel starts its orbit at the origin, independent of its neighbours.
                 buffer = 0
@@ -90,10 +90,10 @@ Public Class Form1
                 ' Drawn straight onto the control surface, so the image is not kept when the box
                 ' repaints.
                 Using grafik As Graphics = PictureBox1.CreateGraphics(), pinsel As New SolidBrush(Color.FromArgb(rot, grün, blau))
-                    grafik.FillRectangle(pinsel, New Rectangle(yyy, xxx, 1, 1))
+                    grafik.FillRectangle(pinsel, New Rectangle(spalte, zeile, 1, 1))
                 End Using
-            Next xxx
-        Next yyy
+            Next zeile
+        Next spalte
     End Sub
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
